@@ -38,7 +38,10 @@ Public Class Form1
         Aztnet1.ByteNumber = 0
         If bUpdate Then
             Dim TheFont As New Font("AZTW", CSng(fontsizes.SelectedItem), FontStyle.Regular)
+            Dim OldFont As Font = barcode1.Font
             barcode1.Font = TheFont
+            ' The box keeps its font when the new one is equal; dispose whichever is left over.
+            If barcode1.Font Is TheFont Then OldFont.Dispose() Else TheFont.Dispose()
         End If
 
         Dim buffer1 As String = Aztnet1.Barcode()
@@ -66,10 +69,9 @@ Public Class Form1
 
     Private Sub print_button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles print_button.Click
         Try
-            AddHandler Me.PrintDocument1.PrintPage, AddressOf Me.PrintDocument1_PrintPage
             PrintDocument1.Print()
         Catch exObj As Exception
-            MessageBox.Show("An error occurred while printing", exObj.ToString())
+            MessageBox.Show(exObj.ToString(), "An error occurred while printing")
             decoded.Text = ""
         End Try
     End Sub
@@ -82,6 +84,8 @@ Public Class Form1
         ' from the top, while the font size stays in points.
         e.Graphics.PageUnit = GraphicsUnit.Document
         e.Graphics.DrawString(theBarcode, TheFont, theBrush, 100, 300)
+        TheFont.Dispose()
+        theBrush.Dispose()
         ' Check for more pages
         e.HasMorePages = False
     End Sub
