@@ -44,8 +44,7 @@ Public Class Form1
             If barcode1.Font Is TheFont Then OldFont.Dispose() Else TheFont.Dispose()
         End If
 
-        Dim buffer1 As String = Aztnet1.Barcode()
-        barcode1.Text = Aztnet1.Barcode
+        barcode1.Text = Aztnet1.Barcode()
         ' Clear the outputs on error so a stale barcode is not copied, printed or decoded.
         If Aztnet1.ErrorCode > 0 Then
             barcode1.Text = ""
@@ -78,12 +77,11 @@ Public Class Form1
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim TheFont As New Font("AZTW", CSng(fontsizes.SelectedItem), FontStyle.Regular)
-        Dim theBarcode As String = barcode1.Text
         Dim theBrush As SolidBrush = New SolidBrush(Color.Black)
         ' Document units are 1/300 inch, so the barcode is drawn 1/3 inch from the left and 1 inch
         ' from the top, while the font size stays in points.
         e.Graphics.PageUnit = GraphicsUnit.Document
-        e.Graphics.DrawString(theBarcode, TheFont, theBrush, 100, 300)
+        e.Graphics.DrawString(barcode1.Text, TheFont, theBrush, 100, 300)
         TheFont.Dispose()
         theBrush.Dispose()
         ' Check for more pages
@@ -96,8 +94,7 @@ Public Class Form1
 
     Private Sub ButtonDecode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDecode.Click
         ' Decodes the displayed barcode rather than the typed data, to check the round trip.
-        Dim therwdata As String = barcode1.Text
-        decoded.Text = Aztnet1.BarDecode(therwdata)
+        decoded.Text = Aztnet1.BarDecode(barcode1.Text)
     End Sub
 
     Private Sub ButtonEncode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEncode.Click
