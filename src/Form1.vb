@@ -16,13 +16,13 @@ Public Class Form1
     Dim bUpdate As Boolean = False
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Add sizes to font data
-        Dim TheFonts As New ArrayList
+        Dim TheSizes As New ArrayList
         Dim iSize As Integer = 2
         While iSize <= 14
-            TheFonts.Add(iSize.ToString)
+            TheSizes.Add(iSize.ToString)
             iSize += 2
         End While
-        fontsizes.DataSource = TheFonts
+        fontsizes.DataSource = TheSizes
         ' The list holds 2, 4, ... 14, so index 5 selects 12.
         fontsizes.SelectedIndex = 5
         bUpdate = True
